@@ -15,7 +15,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/Billing/LabRefundSearch.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
                 Dim dependencies(1) As String
                 dependencies(0) = "~/Billing/LabRefundSearch.aspx"
                 dependencies(1) = "~/Billing/LabRefundSearch.aspx.vb"
@@ -157,7 +156,13 @@ Namespace ASP
             Dim searchButton As System.Web.UI.WebControls.Button
             Dim clearButton As System.Web.UI.HtmlControls.HtmlButton
             Dim parser As System.Web.UI.IParserAccessor = control
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 514, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf &
+                "                            <table id=""tblpatient"" style=""width: 100%; margin-left: 0px; margin-top: 0px; padding: 0px; box-sizing: border-box;"">" & vbCrLf &
+                "                                <tr>" & vbCrLf &
+                "                                    <td style=""width: 10%; text-align: center;"">Refund No" & vbCrLf &
+                "                                    </td>" & vbCrLf &
+                "                                    <td style=""width: 10%;"">" & vbCrLf &
+                "                                        "))
             refundInput = Me.__BuildControltxtRefund()
             parser.AddParsedSubObject(refundInput)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 10%; text-align: center;"">Refund From Date</td>" & vbCrLf & "                                    <td style=""width: 10%;"">" & vbCrLf & "                                        "))
@@ -175,7 +180,11 @@ Namespace ASP
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 10%; text-align: center;"">" & vbCrLf & "                                        "))
             clearButton = Me.__BuildControlbtnClear()
             parser.AddParsedSubObject(clearButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(514, 374, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(" " & vbCrLf &
+                "                                    </td>" & vbCrLf &
+                "                                </tr>" & vbCrLf &
+                "                            </table>" & vbCrLf &
+                "                    "))
             Return control
         End Function
 
@@ -559,7 +568,7 @@ Namespace ASP
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                    <!--End of Search Div-->" & vbCrLf & "                    "))
             listDiv = Me.__BuildControlSearchListDiv()
             parser.AddParsedSubObject(listDiv)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(888, 326, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                 "))
             pageField = Me.__BuildControlhdnpage()
             parser.AddParsedSubObject(pageField)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
@@ -618,7 +627,7 @@ Namespace ASP
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                "))
             progress = Me.__BuildControlUpdateProgess1()
             parser.AddParsedSubObject(progress)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1214, 830, True))
+            parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "        "))
             panel = Me.__BuildControlUpdatePanel1()
             parser.AddParsedSubObject(panel)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & vbCrLf & "    "))
@@ -635,19 +644,121 @@ Namespace ASP
         End Sub
 
         Private Sub __Render__control1(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
-            Me.WriteUTF8ResourceString(__w, 2044, 7655, True)
+            __w.Write(vbCrLf &
+                vbCrLf &
+                "<!DOCTYPE html>" & vbCrLf &
+                "<html >" & vbCrLf &
+                "<head>" & vbCrLf &
+                "<title></title>" & vbCrLf &
+                "    " & vbCrLf &
+                "    <link href=""../../Include/css/bootstrap.min.css"" rel=""stylesheet"" />" & vbCrLf &
+                "    <link href=""../../skins/AstraDefault/CssAstra.min.css"" rel=""Stylesheet""" & vbCrLf &
+                "        type=""text/css"" />" & vbCrLf &
+                "    <link href=""../../Include/css/font-awesome.min.css"" rel=""stylesheet"" />" & vbCrLf &
+                "    <link href=""../../skins/AstraDefault/grid.css"" rel=""stylesheet"" type=""text/css"" />" & vbCrLf &
+                "    <link href='../Include/jquery-ui-1.11.4.custom/jquery-ui.min.css' rel=""stylesheet"" />" & vbCrLf &
+                "    " & vbCrLf &
+                vbCrLf &
+                "    <script src=""../Include/jquery-ui-1.11.4.custom/external/jquery/jquery.js""></script>" & vbCrLf &
+                "        <script src=""../Include/jquery-ui-1.11.4.custom/jquery-ui.min.js""></script>" & vbCrLf &
+                "        <script type=""text/javascript"" src=""../Include/JS/jquery.fileDownload.js""></script>" & vbCrLf &
+                "        <script src=""../../Include/JS/bootstrap.min.js""></script>" & vbCrLf &
+                "        <script src=""../../Include/JS/bootstrap-datepicker.js""></script>" & vbCrLf &
+                "        <script src=""../../Include/JS/Common.js""></script>" & vbCrLf &
+                "    " & vbCrLf &
+                "    <style type=""text/css"">" & vbCrLf &
+                "        a.BlackLinkmode {" & vbCrLf &
+                "            font-size: 10px;" & vbCrLf &
+                "        }" & vbCrLf &
+                vbCrLf &
+                "        a {" & vbCrLf &
+                "            font-size: 10px;" & vbCrLf &
+                "        }" & vbCrLf &
+                vbCrLf &
+                "        .divLoadStatus {" & vbCrLf &
+                "            top: -30px !important;" & vbCrLf &
+                "            position: fixed;" & vbCrLf &
+                "            z-index: 9999999999999;" & vbCrLf &
+                "            left: 40%;" & vbCrLf &
+                "            padding: 10px;" & vbCrLf &
+                "            margin: 10px;" & vbCrLf &
+                "            display: block;" & vbCrLf &
+                "            border: 2px solid gray;" & vbCrLf &
+                "            border-radius: 5px;" & vbCrLf &
+                "            text-align: center;" & vbCrLf &
+                "            font-size: larger;" & vbCrLf &
+                "            font-style: oblique;" & vbCrLf &
+                "        }" & vbCrLf &
+                "    </style>" & vbCrLf &
+                vbCrLf &
+                "    <script type=""text/javascript"">" & vbCrLf &
+                vbCrLf &
+                "        (function ($) {" & vbCrLf &
+                "            jQuery.fn.selectText = function () {" & vbCrLf &
+                "                this.find('input').each(function () {" & vbCrLf &
+                "                    if ($(this).prev().length == 0 || !$(this).prev().hasClass('p_hidden')) {" & vbCrLf &
+                "                        $('<p class=""p_hidden"" style=""position:absolute; top:-1000px;"">' + $(this).val() + '</p>').insertBefore($(this));" & vbCrLf &
+                "                    }" & vbCrLf &
+                "                });" & vbCrLf &
+                "                var doc = document;" & vbCrLf &
+                "                var element = this[0];" & vbCrLf &
+                "                if (doc.body.createTextRange) {" & vbCrLf &
+                "                    var range = document.body.createTextRange();" & vbCrLf &
+                "                    range.moveToElementText(element);" & vbCrLf &
+                "                    range.select();" & vbCrLf &
+                "                } else if (window.getSelection) {" & vbCrLf &
+                "                    var selection = window.getSelection();" & vbCrLf &
+                "                    var range = document.createRange();" & vbCrLf &
+                "                    range.selectNodeContents(element);" & vbCrLf &
+                "                    selection.removeAllRanges();" & vbCrLf &
+                "                    selection.addRange(range);" & vbCrLf &
+                "                }" & vbCrLf &
+                "                this.find('input').each(function () {" & vbCrLf &
+                "                    $(this).prev().html($(this).val());" & vbCrLf &
+                "                });" & vbCrLf &
+                "            };" & vbCrLf &
+                "        })(jQuery);" & vbCrLf &
+                "        function ShowClose() {" & vbCrLf &
+                "            $(""#btnClose"").show();" & vbCrLf &
+                "        }" & vbCrLf &
+                "        function HideClose() {" & vbCrLf &
+                "            $(""#btnClose"").hide();" & vbCrLf &
+                "        }" & vbCrLf &
+                "        function pageLoad() {" & vbCrLf &
+                "            if (('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
             __w.Write("' == 'LR') || ('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
-            Me.WriteUTF8ResourceString(__w, 9699, 740, True)
+            __w.Write("' == 'LAR')) {" & vbCrLf &
+                "                ShowClose();" & vbCrLf &
+                "            }" & vbCrLf &
+                "            else {" & vbCrLf &
+                "                HideClose();" & vbCrLf &
+                "            }" & vbCrLf &
+                "            $(""#hfMdule"").val('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
-            Me.WriteUTF8ResourceString(__w, 10439, 1395, True)
+            __w.Write("');" & vbCrLf &
+                "        }" & vbCrLf &
+                vbCrLf &
+                "    </script>" & vbCrLf &
+                "</head>" & vbCrLf &
+                "<body style=""font-size:11px;"">" & vbCrLf &
+                "<script type=""text/javascript"">" & vbCrLf &
+                "    if (('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
             __w.Write("' == 'LR') || ('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
-            Me.WriteUTF8ResourceString(__w, 11834, 366, True)
+            __w.Write("' == 'LAR')) {" & vbCrLf &
+                "        ShowClose();" & vbCrLf &
+                "    }" & vbCrLf &
+                "    else {" & vbCrLf &
+                "        HideClose();" & vbCrLf &
+                "    }" & vbCrLf &
+                "    $(""#hfMdule"").val('")
             __w.Write(System.Web.HttpUtility.JavaScriptStringEncode(Request("module")))
-            Me.WriteUTF8ResourceString(__w, 12200, 6389, True)
+            __w.Write("');" & vbCrLf &
+                "</script>" & vbCrLf &
+                "    ")
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
         End Sub
@@ -655,7 +766,6 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Protected Overrides Sub FrameworkInitialize()
             MyBase.FrameworkInitialize()
-            Me.SetStringResourcePointer(__stringResource, 0)
             Me.__BuildControlTree(Me)
             Me.AddWrappedFileDependencies(__fileDependencies)
             Me.Request.ValidateInput()
