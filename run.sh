@@ -20,12 +20,16 @@ CREATE DATABASE labrefund OWNER billing;
 SQL
 PGPASSWORD=billing psql -q -v ON_ERROR_STOP=1 -h localhost -U billing -d labrefund -f src/App_Data/schema.sql -f stubs/trunc.sql
 
-pkill -f fastcgi-mono-server4 || true
+pkill -f fastcgi-mono-server4 && while pgrep -f fastcgi-mono-server4 >/dev/null; do sleep 1; done
 nginx -p "$PWD/" -c stubs/nginx.conf -s stop 2>/dev/null || true
 nohup fastcgi-mono-server4 /applications=/:"$PWD/src/" /socket=tcp:127.0.0.1:9000 > /tmp/labrefund-fastcgi.log 2>&1 &
 nginx -p "$PWD/" -c stubs/nginx.conf
 url=http://127.0.0.1:8080/Billing/LabRefundSearch.aspx?module=LR
-for _ in $(seq 60); do curl -sf -o /dev/null "$url" && break; sleep 2; done
+for i in $(seq 60); do
+    curl -sf -o /dev/null "$url" && break
+    [ "$i" -lt 60 ] || { cat /tmp/labrefund-fastcgi.log; exit 1; }
+    sleep 2
+done
 echo "Lab Refund Search: $url"
 
 if [ "${1:-}" = test ]; then
