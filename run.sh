@@ -1,5 +1,6 @@
 #!/usr/bin/env bash
-# Installs what this machine lacks, builds the site, sets up its database and starts it on 127.0.0.1:8080.
+# Installs what this machine lacks and the browser libraries from npm, builds the site, sets up its database
+# and starts it on 127.0.0.1:8080.
 # "bash run.sh test" then runs the tests against it.
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -9,6 +10,7 @@ if ! command -v fastcgi-mono-server4 nginx pg_ctlcluster mcs >/dev/null; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y mono-fastcgi-server4 nginx-light postgresql mono-devel
 fi
 
+npm ci
 dotnet build src/App.vbproj
 
 cluster=$(pg_lsclusters --no-header | head -n 1)
@@ -33,5 +35,9 @@ done
 echo "Lab Refund Search: $url"
 
 if [ "${1:-}" = test ]; then
+    if ! command -v chromium chromedriver >/dev/null; then
+        apt-get update
+        DEBIAN_FRONTEND=noninteractive apt-get install -y chromium chromium-driver
+    fi
     dotnet test tests/Tests.vbproj
 fi
