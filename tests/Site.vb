@@ -1,4 +1,4 @@
-' Rows of the tests' own and the page's requests, as a browser sends them to the started site.
+' The tests' own rows in the database, and the page's requests as a browser sends them to the started site.
 Public Module Site
     Public Const PageUrl As String = "http://127.0.0.1:8080/Billing/LabRefundSearch.aspx?module=LR"
     Public Const Outlet As String = "OU01"
