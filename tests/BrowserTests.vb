@@ -17,7 +17,7 @@ Public Class BrowserTests
             browser.FindElement(OpenQA.Selenium.By.Id("txtRefrmdate")).Click()
             browser.FindElement(OpenQA.Selenium.By.CssSelector(".datepicker-days th.prev")).Click()
             browser.FindElement(OpenQA.Selenium.By.XPath("//div[contains(@class,'datepicker-days')]//td[contains(@class,'day') and not(contains(@class,'old')) and .='1']")).Click()
-            Assert.Equal(firstOfLastMonth.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture),
+            Assert.Equal(DateText(firstOfLastMonth),
                          browser.FindElement(OpenQA.Selenium.By.Id("txtRefrmdate")).GetAttribute("value"))
             browser.FindElement(OpenQA.Selenium.By.Id("btnPatientSearch")).Click()
 

@@ -33,7 +33,7 @@ Public Class PageTests
         Dim todays As String = AddRefund(patientNo, DateTime.Now)
         Dim beforeRange As String = AddRefund(patientNo, DateTime.Today.AddDays(-11))
         Dim otherPatient As String = AddRefund(AddPatient(NewId(8)), DateTime.Now)
-        Dim fromDate As String = DateTime.Today.AddDays(-10).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+        Dim fromDate As String = DateText(DateTime.Today.AddDays(-10))
 
         Dim html As String = PostBack("btnPatientSearch", "", fromDate, Today(), typed).Content.ReadAsStringAsync().Result
 
@@ -55,7 +55,7 @@ Public Class PageTests
         Dim patientNo As String = AddPatient(NewId(8))
         Dim todays As String = AddRefund(patientNo, DateTime.Now)
         Dim lastYear As String = AddRefund(patientNo, DateTime.Today.AddYears(-1))
-        Dim lastYearDate As String = DateTime.Today.AddYears(-1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+        Dim lastYearDate As String = DateText(DateTime.Today.AddYears(-1))
 
         Dim html As String = PostBack("btnClear", lastYear, lastYearDate, lastYearDate, patientNo).Content.ReadAsStringAsync().Result
 

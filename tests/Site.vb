@@ -4,8 +4,13 @@ Public Module Site
     Public Const Outlet As String = "OU01"
     Private ReadOnly Ids As New Random()
 
+    ' A day as the page's date boxes hold it.
+    Public Function DateText(ByVal day As DateTime) As String
+        Return day.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Function Today() As String
-        Return DateTime.Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+        Return DateText(DateTime.Today)
     End Function
 
     Public Function NewId(ByVal digits As Integer) As String
