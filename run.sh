@@ -5,7 +5,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 
-if ! command -v fastcgi-mono-server4 nginx pg_ctlcluster mcs >/dev/null; then
+if ! type -P fastcgi-mono-server4 nginx pg_ctlcluster mcs >/dev/null; then
     apt-get update
     DEBIAN_FRONTEND=noninteractive apt-get install -y mono-fastcgi-server4 nginx-light postgresql mono-devel
 fi
@@ -35,7 +35,7 @@ done
 echo "Lab Refund Search: $url"
 
 if [ "${1:-}" = test ]; then
-    if ! command -v chromium chromedriver >/dev/null; then
+    if ! type -P chromium chromedriver >/dev/null; then
         apt-get update
         DEBIAN_FRONTEND=noninteractive apt-get install -y chromium chromium-driver
     fi
