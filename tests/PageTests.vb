@@ -48,6 +48,10 @@ Public Class PageTests
 
         Assert.NotNull(GridRow(html, todays))
         Assert.Null(GridRow(html, inRange))
+
+        html = PostBack("btnPatientSearch", "", Today(), Today(), "AB\").Content.ReadAsStringAsync().Result
+
+        Assert.Contains("$('#txtPatientID').val('AB\\');", html)
     End Sub
 
     <Fact>
@@ -68,18 +72,17 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub MissingDatesWarnAndDatesInAnotherFormatFail()
+    Public Sub MissingDatesAndDatesInAnotherFormatWarn()
         Dim html As String = PostBack("btnPatientSearch", "", "", Today(), "").Content.ReadAsStringAsync().Result
         Assert.Contains("ShowError('Warning','Please enter from date ');", html)
 
         html = PostBack("btnPatientSearch", "", Today(), "", "").Content.ReadAsStringAsync().Result
         Assert.Contains("ShowError('Warning','Please enter to date ');", html)
 
-        Dim response As HttpResponseMessage = PostBack("btnPatientSearch", "", "2026-12-01", Today(), "", async:=False)
-        Assert.Equal(Net.HttpStatusCode.InternalServerError, response.StatusCode)
-        Assert.Contains("Error On From Date Format ! ", response.Content.ReadAsStringAsync().Result)
+        html = PostBack("btnPatientSearch", "", "2026-12-01", Today(), "").Content.ReadAsStringAsync().Result
+        Assert.Contains("ShowError('Warning','Error On From Date Format ! ');", html)
 
-        response = PostBack("btnPatientSearch", "", Today(), "12/31/2026", "", async:=False)
-        Assert.Contains("Error On To Date Format ! ", response.Content.ReadAsStringAsync().Result)
+        html = PostBack("btnPatientSearch", "", Today(), "12/31/2026", "").Content.ReadAsStringAsync().Result
+        Assert.Contains("ShowError('Warning','Error On To Date Format ! ');", html)
     End Sub
 End Class

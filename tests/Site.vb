@@ -58,23 +58,18 @@ Public Module Site
         Return Text.RegularExpressions.Regex.Match(html, "id=""" & id & """[^>]*value=""([^""]*)""").Groups(1).Value
     End Function
 
-    ' Opens the page, then posts the form back as the button would, with the boxes filled in;
-    ' async as the UpdatePanel sends it, or as a plain postback.
+    ' Opens the page, then posts the form back as the UpdatePanel sends the button's click, with the boxes filled in.
     Public Function PostBack(ByVal button As String, ByVal refundNo As String, ByVal fromDate As String, ByVal toDate As String,
-                             ByVal patientId As String, Optional ByVal async As Boolean = True) As HttpResponseMessage
+                             ByVal patientId As String) As HttpResponseMessage
         Dim client As New HttpClient()
         Dim page As String = client.GetStringAsync(PageUrl).Result
         Dim fields As New Dictionary(Of String, String) From {
             {"__EVENTTARGET", button}, {"__EVENTARGUMENT", ""},
             {"__VIEWSTATE", HiddenValue(page, "__VIEWSTATE")}, {"__EVENTVALIDATION", HiddenValue(page, "__EVENTVALIDATION")},
             {"txtRefund", refundNo}, {"txtRefrmdate", fromDate}, {"txtReTodate", toDate}, {"txtPatientID", patientId},
-            {"hdnpage", ""}, {"hfMdule", "LR"}}
+            {"hdnpage", ""}, {"hfMdule", "LR"}, {"ScriptManger1", "UpdatePanel1|" & button}, {"__ASYNCPOST", "true"}}
         Dim request As New HttpRequestMessage(HttpMethod.Post, PageUrl)
-        If async Then
-            fields.Add("ScriptManger1", "UpdatePanel1|" & button)
-            fields.Add("__ASYNCPOST", "true")
-            request.Headers.Add("X-MicrosoftAjax", "Delta=true")
-        End If
+        request.Headers.Add("X-MicrosoftAjax", "Delta=true")
         request.Content = New FormUrlEncodedContent(fields)
         Return client.SendAsync(request).Result
     End Function

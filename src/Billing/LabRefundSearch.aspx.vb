@@ -44,7 +44,11 @@ Partial Public Class Billing_LabRefundSerach
     End Sub
 
     Protected Sub btnPatientSearch_Click(sender As Object, e As EventArgs) Handles btnPatientSearch.Click
-        SearchRefund()
+        Try
+            SearchRefund()
+        Catch ex As Exception
+            _genFun.RunScript(Me, "ShowError('Warning','" + System.Web.HttpUtility.JavaScriptStringEncode(ex.Message) + "');dateload();", True)
+        End Try
     End Sub
     Private Sub SearchRefund()
         txtPatientID.Value = txtPatientID.Value.Replace("'", "").Trim()
@@ -56,7 +60,7 @@ Partial Public Class Billing_LabRefundSerach
         If txtPatientID.Value.Trim.Length > 0 Then
             Dim PatientBLL As New PatientBLL
             txtPatientID.Value = PatientBLL.PatientNumberConvert(txtPatientID.Value.Trim())
-            RunScript("$('#txtPatientID').val('" + txtPatientID.Value + "');")
+            RunScript("$('#txtPatientID').val('" + System.Web.HttpUtility.JavaScriptStringEncode(txtPatientID.Value) + "');")
         End If
         If txtRefrmdate.Value.Trim.Length > 0 Then
             If (_genFun.ConvertToDate(txtRefrmdate.Value.Trim(), dtRefund, "dd/MM/yyyy") = False) Then
@@ -128,7 +132,11 @@ Partial Public Class Billing_LabRefundSerach
 
     Protected Sub grdPatients_PageIndexChanging(sender As Object, e As GridViewPageEventArgs) Handles grdPatients.PageIndexChanging
         grdPatients.PageIndex = e.NewPageIndex
-        SearchRefund()
+        Try
+            SearchRefund()
+        Catch ex As Exception
+            _genFun.RunScript(Me, "ShowError('Warning','" + System.Web.HttpUtility.JavaScriptStringEncode(ex.Message) + "');dateload();", True)
+        End Try
     End Sub
 
     Protected Sub grdPatients_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles grdPatients.RowDataBound
