@@ -6,8 +6,6 @@ Namespace ASP
 
         Private Shared __initialized As Boolean
 
-        Private Shared __stringResource As Object
-
         Private Shared __fileDependencies As Object
 
         <System.Diagnostics.DebuggerNonUserCode()>
