@@ -2,7 +2,7 @@ Namespace ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class billing_labrefundsearch_aspx
-        Inherits Global.Billing_LabRefundSerach
+        Inherits Global.Billing_LabRefundSearch
 
         Private Shared __initialized As Boolean
 

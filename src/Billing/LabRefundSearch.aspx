@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false"  CodeFile="LabRefundSearch.aspx.vb" theme="Default" Inherits="Billing_LabRefundSerach" EnableEventValidation="false" %>
+<%@ Page Language="VB" AutoEventWireup="false"  CodeFile="LabRefundSearch.aspx.vb" theme="Default" Inherits="Billing_LabRefundSearch" EnableEventValidation="false" %>
 
 <!DOCTYPE html>
 <html >

@@ -1,4 +1,4 @@
-Partial Public Class Billing_LabRefundSerach
+Partial Public Class Billing_LabRefundSearch
 
     '''<summary>
     '''ScriptManger1 control.

@@ -10,7 +10,7 @@ Imports System.Data.SqlClient
 Imports Cylaza.Sysatro.CAS.Domain
 Imports Cylaza.Sysatro.CAS.Core
 
-Partial Public Class Billing_LabRefundSerach
+Partial Public Class Billing_LabRefundSearch
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
     Dim BillingBLL As New BillingBLL
